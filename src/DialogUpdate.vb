@@ -123,7 +123,7 @@ Public Class DialogUpdate
                         IO.File.Move(Application.StartupPath & "\Def.tmp", Application.StartupPath & "\Def.dat")
                         Label1.Text = "New definitions installed"
 
-                        MsgBox("New definitions (" & NewDef.a & ") installed", MsgBoxStyle.Information)
+                        MsgBox("New definitions (" & NewDef.Def & ") installed", MsgBoxStyle.Information)
                     Catch ex As Exception
                         Label1.Text = ""
                         MsgBox("Definitions can't be installed: " & ex.Message, MsgBoxStyle.Exclamation)
