@@ -62,15 +62,8 @@ Public Class DialogUpdateTests
     If WithDef Then File.Copy(StubDef, IO.Path.Combine(Served, "Def.dat"), True)
   End Sub
 
-  ''' <summary>
-  ''' Runs the dialog with the proxy at this port; returns whether it closed by itself.
-  ''' </summary>
-  Private Shared Function RunDialog(ByVal Messages As List(Of String), Optional ByVal Port As Integer = 0) As Boolean
-    WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", If(Port = 0, ServerPort, Port))
-    Return RunUntilClosed(New DialogUpdate, Messages)
-  End Function
-
   Public Sub New()
+    WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ServerPort)
     For Each Name As String In {"Def.dat", "Def.tmp", "Def.gz", "Update.exe.tmp", "Update.bat"}
       File.Delete(Beside(Name))
       File.Delete(IO.Path.Combine(Served, Name))
@@ -83,7 +76,7 @@ Public Class DialogUpdateTests
     Serve("2026-12-01~" & AssemblyVersion.ToString, True)
     Dim Messages As New List(Of String)
 
-    Assert.True(RunDialog(Messages))
+    Assert.True(RunUntilClosed(New DialogUpdate, Messages))
 
     Dim Installed As Def = ReadDef(Beside("Def.dat"))
     Assert.Equal({"Example Toolbar", "Example Player"}, Installed.Programmas.Select(Function(P) P.Title))
@@ -99,7 +92,7 @@ Public Class DialogUpdateTests
     Serve("2026-12-01~" & AssemblyVersion.ToString, True)
     Dim Messages As New List(Of String)
 
-    Assert.True(RunDialog(Messages))
+    Assert.True(RunUntilClosed(New DialogUpdate, Messages))
 
     Assert.Empty(Messages)
     Assert.Equal(Before, File.ReadAllBytes(Beside("Def.dat")))
@@ -115,7 +108,6 @@ Public Class DialogUpdateTests
     Dim Messages As New List(Of String)
     ' Starting Update.bat is the Windows shell's job: under Mono it throws, Mono's message loop
     ' swallows that, and the dialog stays open, so the test closes it once the message is shown.
-    WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ServerPort)
     Using Closer As New Timer With {.Interval = 100, .Enabled = True}
       AddHandler Closer.Tick, Sub() If Messages.Count > 0 Then Dialog.Close()
       RunUntilClosed(Dialog, Messages)
@@ -138,14 +130,15 @@ Public Class DialogUpdateTests
     Dim Before As Byte() = File.ReadAllBytes(Beside("Def.dat"))
     Serve("2026-12-01~" & AssemblyVersion.ToString, False)
     Dim Messages As New List(Of String)
-    Assert.True(RunDialog(Messages))
+    Assert.True(RunUntilClosed(New DialogUpdate, Messages))
     Assert.Equal({"Definitions can't be downloaded: (404) Not Found."}, Messages)
     Assert.Equal(Before, File.ReadAllBytes(Beside("Def.dat")))
 
     ' No server reachable, and a stale Def.gz beside the exe
     File.WriteAllText(Beside("Def.gz"), "stale")
+    WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", FreePort())
     Messages.Clear()
-    Assert.True(RunDialog(Messages, FreePort()))
+    Assert.True(RunUntilClosed(New DialogUpdate, Messages))
     Assert.Empty(Messages)
     Assert.Equal(Before, File.ReadAllBytes(Beside("Def.dat")))
     Assert.False(File.Exists(Beside("Def.gz")))
