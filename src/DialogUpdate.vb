@@ -19,9 +19,9 @@ Public Class DialogUpdate
         If IO.File.Exists(Application.StartupPath & "\Def.dat") Then
             Dim DefXS As New XmlSerializer(GetType(Def))
 
-            Using composedFile As New FileStream(Application.StartupPath & "\Def.dat", FileMode.Open)
-                Using uncomposedStream As New GZipStream(composedFile, CompressionMode.Decompress)
-                    Def = CType(DefXS.Deserialize(uncomposedStream), Def)
+            Using compressedFile As New FileStream(Application.StartupPath & "\Def.dat", FileMode.Open)
+                Using uncompressedStream As New GZipStream(compressedFile, CompressionMode.Decompress)
+                    Def = CType(DefXS.Deserialize(uncompressedStream), Def)
                 End Using
             End Using
 
@@ -109,9 +109,9 @@ Public Class DialogUpdate
                 Dim DefXS As XmlSerializer = New XmlSerializer(GetType(Antiseptic.Def))
                 Dim NewDef As Def
 
-                Using composedFile As New FileStream(Application.StartupPath & "\Def.tmp", FileMode.Open)
-                    Using uncomposedStream As New GZipStream(composedFile, CompressionMode.Decompress)
-                        NewDef = CType(DefXS.Deserialize(uncomposedStream), Def)
+                Using compressedFile As New FileStream(Application.StartupPath & "\Def.tmp", FileMode.Open)
+                    Using uncompressedStream As New GZipStream(compressedFile, CompressionMode.Decompress)
+                        NewDef = CType(DefXS.Deserialize(uncompressedStream), Def)
                     End Using
                 End Using
 
