@@ -78,7 +78,7 @@ Public Class DialogUpdate
                 End Try
 
                 Label1.Text = ""
-                MsgBox("Update could not be downloaded: " & (ErrMsg))
+                MsgBox("Update could not be downloaded: " & ErrMsg)
             Else
                 Dim StreamWriter As StreamWriter = New StreamWriter(Application.StartupPath & "\Update.bat")
                 StreamWriter.WriteLine("@ECHO OFF")
@@ -106,7 +106,7 @@ Public Class DialogUpdate
                 Label1.Text = ""
                 MsgBox("Definitions can't be downloaded: " & ErrMsg)
             Else
-                Dim DefXS As XmlSerializer = New XmlSerializer(GetType(Antiseptic.Def))
+                Dim DefXS As XmlSerializer = New XmlSerializer(GetType(Def))
                 Dim NewDef As Def
 
                 Using compressedFile As New FileStream(Application.StartupPath & "\Def.tmp", FileMode.Open)
